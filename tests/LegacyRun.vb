@@ -46,8 +46,9 @@ Friend Class LegacyRun
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not _process.HasExited Then _process.Kill()
+        If Not _process.HasExited Then _process.Kill() : _process.WaitForExit()
         _process.Dispose()
+        Directory.Delete(Home, True)
     End Sub
 
     ''' <summary>What the process printed; to be read once it has ended.</summary>
@@ -64,10 +65,10 @@ Friend Class LegacyRun
         End Get
     End Property
 
-    ''' <summary>Runs xdotool commands against this display, through bash for the window arithmetic.</summary>
+    ''' <summary>Runs xdotool commands against this display, through bash for the window arithmetic, for 30 seconds at most.</summary>
     Friend Shared Sub Xdotool(commands As String)
-        Using shell As Process = Process.Start(New ProcessStartInfo("bash", "-c """ & commands & """") With {.UseShellExecute = False})
-            shell.WaitForExit(30000)
+        Using shell As Process = Process.Start(New ProcessStartInfo("timeout", "30 bash -c """ & commands & """") With {.UseShellExecute = False})
+            shell.WaitForExit()
         End Using
     End Sub
 
