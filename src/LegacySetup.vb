@@ -202,6 +202,7 @@ Public Class LegacySetup
         My.Settings.savedFontColor = colorSelectedFontColor
         My.Settings.savedCountdownSecondsIndex = Convert.ToInt32(decimalCountdownSeconds)
         My.Settings.savedShowSetup = checkboxShowSetup.Checked
+        My.Settings.savedMonOff = booleanTurnMonitorOff
         My.Settings.savedCountdownSecondsIndex = comboboxCountdown.SelectedIndex
         My.Settings.savedDispCont = booleanDisplayContinuously
         My.Settings.Save()

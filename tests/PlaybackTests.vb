@@ -43,6 +43,7 @@ Public Class PlaybackTests
     Public Sub FileExitSavesTheChoicesThatLoadPutBack()
         Using run As New LegacyRun("savedSystem=SAMARITAN", "savedAction=Restart", "savedFontColor=Gold")
             LegacyRun.Xdotool("W=$(xdotool search --sync --onlyvisible --name '^Legacy Setup$' | head -1); sleep 1; " &
+                              "xdotool mousemove --window $W 20 68 click 1; sleep 1; " &
                               "xdotool mousemove --window $W 28 14 click 1; sleep 1; xdotool mousemove --window $W 61 68 click 1")
             Assert.True(run.Ended(30), run.Errors)
             Dim values As Dictionary(Of String, String) = XElement.Load(run.SettingsFile)...<setting>.ToDictionary(Function(s) s.@name, Function(s) s.<value>.Value)
@@ -50,6 +51,7 @@ Public Class PlaybackTests
             Assert.Equal("Restart", values("savedAction"))
             Assert.Equal("Gold", values("savedFontColor"))
             Assert.Equal("0", values("savedCountdownSecondsIndex"))
+            Assert.Equal("True", values("savedMonOff"))
         End Using
     End Sub
 
