@@ -193,7 +193,7 @@ Public Class formLegacy
     End Sub
 
     ''' <summary>
-    ''' The whole sequence runs here. With the "Nothing" action and continuous display it calls
+    ''' The whole sequence runs here. With the "Nothing" action and continuous display it queues
     ''' itself again and only stops when Abort ends the process.
     ''' </summary>
     Private Sub formLegacy_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
@@ -306,21 +306,23 @@ Public Class formLegacy
                 'Increment the array index.
                 int32ArrayIndex += 1
             Loop
+        Catch ex As Exception
+            'Do nothing.
+        Finally
+            ' Each pass opens a new reader, so this one is closed here.
+            If Not _textStreamReader Is Nothing Then _textStreamReader.Close()
             'Get the total count of arrayDisplayText. Used below
             'to stop the For Each loop to read each arrayDisplayText.
             'Assign to total count of lines in input stream.
             int32TotalArrayLines = int32ArrayIndex
-        Catch ex As Exception
-            'Do nothing.
         End Try
 
         'Clear the display line counter.
         int32ArrayLineCounter = 0
         'Display the array (text resource) one line at a time.
         'Read array into Display.
-        For int32Index = 0 To int32TotalArrayLines
-            ' Slots never filled by the read stay Nothing and are skipped, including the slot at
-            ' the loop's last index.
+        For int32Index = 0 To int32TotalArrayLines - 1
+            ' Slots never filled by the read stay Nothing and are skipped.
             If Not arrayDisplayText(int32Index) Is Nothing Then
                 ' A line that holds only the pause tag, in any case and with any surrounding
                 ' spaces, waits one second and prints nothing.
@@ -402,9 +404,11 @@ Public Class formLegacy
                             Try
                                 ' A missing resource leaves the stream as Nothing, so the failure
                                 ' shows up here as a message box.
-                                Dim displayImage = Image.FromStream(_imageStream)
-                                Clipboard.SetImage(displayImage)
-                                richtextboxDisplay.Paste(displayImageFormatBitMap)
+                                Using displayImage = Image.FromStream(_imageStream)
+                                    Clipboard.SetImage(displayImage)
+                                    richtextboxDisplay.Paste(displayImageFormatBitMap)
+                                End Using
+                                _imageStream.Close()
                             Catch ex As Exception
                                 MessageBox.Show(ex.Message)
                             End Try
@@ -423,9 +427,11 @@ Public Class formLegacy
                             Dim displayImageFormatBitMap = DataFormats.GetFormat(DataFormats.Bitmap)
                             Clipboard.Clear()
                             Try
-                                Dim displayImage = Image.FromStream(_imageStream)
-                                Clipboard.SetImage(displayImage)
-                                richtextboxDisplay.Paste(displayImageFormatBitMap)
+                                Using displayImage = Image.FromStream(_imageStream)
+                                    Clipboard.SetImage(displayImage)
+                                    richtextboxDisplay.Paste(displayImageFormatBitMap)
+                                End Using
+                                _imageStream.Close()
                             Catch ex As Exception
                                 MessageBox.Show(ex.Message)
                             End Try
@@ -444,9 +450,11 @@ Public Class formLegacy
                             Dim displayImageFormatBitMap = DataFormats.GetFormat(DataFormats.Bitmap)
                             Clipboard.Clear()
                             Try
-                                Dim displayImage = Image.FromStream(_imageStream)
-                                Clipboard.SetImage(displayImage)
-                                richtextboxDisplay.Paste(displayImageFormatBitMap)
+                                Using displayImage = Image.FromStream(_imageStream)
+                                    Clipboard.SetImage(displayImage)
+                                    richtextboxDisplay.Paste(displayImageFormatBitMap)
+                                End Using
+                                _imageStream.Close()
                             Catch ex As Exception
                                 MessageBox.Show(ex.Message)
                             End Try
@@ -465,6 +473,8 @@ Public Class formLegacy
                     End If
                     'Display the line slowly, and allow to be cancelled.
                     subDisplayLineSlowly(arrayDisplayText(int32Index))
+                    ' Ends any red highlight, so that it covers its own line only.
+                    richtextboxDisplay.SelectionBackColor = richtextboxDisplay.BackColor
                 End If
             End If
         Next
@@ -490,7 +500,10 @@ Public Class formLegacy
                 ' countdown again.
                 If booleanDisplayContinuously Then
                     'Display continuously.
-                    formLegacy_Shown(sender, e)
+                    ' Queued, so that this pass returns before the next begins and the stack
+                    ' does not grow.
+                    BeginInvoke(New EventHandler(AddressOf formLegacy_Shown), sender, e)
+                    Exit Sub
                 Else
                     'Do nothing.
                 End If

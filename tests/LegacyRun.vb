@@ -14,6 +14,11 @@ Friend Class LegacyRun
 
     ''' <param name="settings">name=value pairs for the user.config that My.Settings reads.</param>
     Sub New(ParamArray settings() As String)
+        Me.New("", settings)
+    End Sub
+
+    ''' <param name="monoOptions">Options for Mono's runtime, such as a --trace, whose lines go to standard output.</param>
+    Sub New(monoOptions As String, settings As String())
         Directory.CreateDirectory(Path.GetDirectoryName(SettingsFile))
         File.WriteAllText(SettingsFile,
             "<configuration><configSections><sectionGroup name=""userSettings"" type=""System.Configuration.UserSettingsGroup, System"">" &
@@ -27,6 +32,7 @@ Friend Class LegacyRun
         info.EnvironmentVariables.Remove("XDG_DATA_HOME")
         info.EnvironmentVariables("PATH") = Stubs & ":" & Environment.GetEnvironmentVariable("PATH")
         info.EnvironmentVariables("MONO_IOMAP") = "all"
+        info.EnvironmentVariables("MONO_ENV_OPTIONS") = monoOptions
         _process = Process.Start(info)
         _out = _process.StandardOutput.ReadToEndAsync()
         _err = _process.StandardError.ReadToEndAsync()

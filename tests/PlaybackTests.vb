@@ -31,11 +31,13 @@ Public Class PlaybackTests
 
     <Fact>
     Public Sub DisplayContinuouslyRepeatsUntilAbort()
-        Using run As New LegacyRun("savedAction=Nothing", "savedDispCont=True", "savedShowSetup=False")
+        ' Mono traces each pass of Shown, so that a pass that never returns, and grows the stack, shows.
+        Using run As New LegacyRun("--trace=M:Legacy.formLegacy:formLegacy_Shown", {"savedAction=Nothing", "savedDispCont=True", "savedShowSetup=False"})
             Assert.False(run.Ended(15))
             LegacyRun.Xdotool("W=$(xdotool search --sync --onlyvisible --name '^Legacy$' | head -1); eval $(xdotool getwindowgeometry --shell $W); " &
                               "xdotool mousemove --window $W $((WIDTH - 44)) $((HEIGHT - 13)) click 1")
             Assert.True(run.Ended(15), run.Errors)
+            Assert.Contains("LEAVE: Legacy.formLegacy:formLegacy_Shown", run.Output)
         End Using
     End Sub
 
