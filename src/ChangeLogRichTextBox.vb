@@ -21,8 +21,8 @@ Public Class ChangeLogRichTextBox
         Catch ex2 As FileNotFoundException
             ' The window stays open here, showing an empty log.
             MessageBox.Show("Legacy change log not found.", "No change log File", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-        Catch exHelp As Exception
-            MessageBox.Show("Help File Error:  " & exHelp.ToString, "No Help", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Catch exChangeLog As Exception
+            MessageBox.Show("Help File Error:  " & exChangeLog.ToString, "No Help", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             ' Closing during Load dismisses the window before it appears.
             Me.Close()
         End Try

@@ -239,7 +239,7 @@ Public Class LegacySetup
 
     End Sub
 
-    Private Sub checkboxMonitorOff_CheckedChanged(sender As Object, e As EventArgs) Handles checkboxTurnMonitorOff.CheckedChanged
+    Private Sub checkboxTurnMonitorOff_CheckedChanged(sender As Object, e As EventArgs) Handles checkboxTurnMonitorOff.CheckedChanged
 
         If checkboxTurnMonitorOff.Checked = True Then 'turn monitor off
             booleanTurnMonitorOff = True

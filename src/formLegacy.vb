@@ -484,7 +484,7 @@ Public Class formLegacy
 
         'Get seconds to wait for next action, if any.
         'Note that this will immmediately advance to the next statement
-        'if mSeconds = 0 or nothing is passed in.
+        'if decimalSeconds = 0 or nothing is passed in.
         wait(decimalCountdownSeconds)
 
         ' This runs after the countdown and before any system action.
@@ -533,22 +533,22 @@ Public Class formLegacy
     ''' the script types. It always makes at least one pass, so 0 or a negative value returns at
     ''' once. The return value is always 0.
     ''' </summary>
-    Public Function wait(Optional ByVal mSeconds As Decimal = 0.01) As Object
-        Dim strt As Date = Date.Now.AddSeconds(mSeconds)
+    Public Function wait(Optional ByVal decimalSeconds As Decimal = 0.01) As Object
+        Dim dateEnd As Date = Date.Now.AddSeconds(decimalSeconds)
         Do
             System.Windows.Forms.Application.DoEvents()
-        Loop Until Date.Now > strt
+        Loop Until Date.Now > dateEnd
         Return 0
     End Function
 
     ''' <summary>
     ''' Nothing produces no output and no line break, while an empty string still adds a line break.
     ''' </summary>
-    Private Sub subDisplayLineSlowly(ByVal strST As String)
+    Private Sub subDisplayLineSlowly(ByVal stringLine As String)
         'Display the Line Slowly.
-        If Not strST Is Nothing Then
-            For int32DisplayStringIndex = 0 To (strST.Length - 1)
-                richtextboxDisplay.AppendText(strST.Substring(int32DisplayStringIndex, 1))
+        If Not stringLine Is Nothing Then
+            For int32DisplayStringIndex = 0 To (stringLine.Length - 1)
+                richtextboxDisplay.AppendText(stringLine.Substring(int32DisplayStringIndex, 1))
                 ' At 0.01 seconds per character, a 40-character line takes at least 0.4 seconds.
                 wait(0.01)
             Next
