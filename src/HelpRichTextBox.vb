@@ -19,8 +19,7 @@ Public Class HelpRichTextBox
         Catch ex As System.IO.FileNotFoundException
             MessageBox.Show("Legacy change log not found.", "No change log File", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Catch ex As Exception
-            Dim errorString As String = "Help File Error:  "
-            MessageBox.Show(errorString + ex.ToString, "No Help", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show("Help File Error:  " + ex.ToString, "No Help", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ' Closing from Load dismisses the dialog before it is ever shown.
             Me.Close()
 

@@ -55,7 +55,6 @@ Module LegacyModule
     Public stringNewChar As String = "" ' keystroke
     Public stringDisplayedChars As String = "" ' what are we displaying?
     Public stringThisComputerName As String = ""
-    Public stringNewDisplayLine As String = ""
     Public stringOpenVMSdateTime As String = ""
     Public stringOpenVMStime As String = ""
     Public stringLinuxDateTime As String = ""

@@ -174,8 +174,8 @@ Public Class LegacySetup
 
     Private Sub menuitemCheckForUpdates_Click(sender As Object, e As EventArgs) Handles menuitemCheckForUpdates.Click
 
-        Dim downloadstringNewVersionDownloadDestination As String = System.IO.Path.GetTempPath.ToString
-        Dim downloadstringVersionInfoDownloadDestinationFile As String = System.IO.Path.GetTempPath.ToString
+        Dim downloadstringNewVersionDownloadDestination As String = System.IO.Path.GetTempPath
+        Dim downloadstringVersionInfoDownloadDestinationFile As String = System.IO.Path.GetTempPath
 
         Me.Refresh()
         Me.Cursor = Cursors.WaitCursor

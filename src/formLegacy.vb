@@ -348,28 +348,27 @@ Public Class formLegacy
                                 ' follow the user's language; the other systems use invariant
                                 ' English names. "ff" gives hundredths of a second.
                                 Case "OpenVMS"
-                                    stringSystemDateTime = Date.Now.ToString("ddd MMM dd HH:mm:ss yyyy").ToString
-                                    stringSystemTime = Date.Now.ToString("HH:mm:ss.ff").ToString
+                                    stringSystemDateTime = Date.Now.ToString("ddd MMM dd HH:mm:ss yyyy")
+                                    stringSystemTime = Date.Now.ToString("HH:mm:ss.ff")
                                 Case "Linux"
                                     stringSystemDateTime = Date.Now.ToString("MMM dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
-                                    stringSystemTime = Date.Now.ToString("HH:mm:ss.ff").ToString
+                                    stringSystemTime = Date.Now.ToString("HH:mm:ss.ff")
                                 Case "SAMARITAN"
                                     'Yeah... really? Standardized (sic).
                                     stringSystemDateTime = Date.Now.ToString("MMM dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
-                                    stringSystemTime = Date.Now.ToString("HH:mm:ss.ff").ToString
+                                    stringSystemTime = Date.Now.ToString("HH:mm:ss.ff")
                                 Case "The MACHINE"
                                     'Yeah... really? Standardized (sic).
                                     stringSystemDateTime = Date.Now.ToString("MMM dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
-                                    stringSystemTime = Date.Now.ToString("HH:mm:ss.ff").ToString
+                                    stringSystemTime = Date.Now.ToString("HH:mm:ss.ff")
                                 Case "This Computer"
                                     stringSystemDateTime = Date.Now.ToString("MMM dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
-                                    stringSystemTime = Date.Now.ToString("HH:mm:ss.ff").ToString
+                                    stringSystemTime = Date.Now.ToString("HH:mm:ss.ff")
                             End Select
                             int32stringComparisonIndex = arrayDisplayText(int32Index).IndexOf("[[DATETIME]]", StringComparison.OrdinalIgnoreCase)
                             stringPrefix = arrayDisplayText(int32Index).Substring(0, int32stringComparisonIndex)
                             stringSuffix = arrayDisplayText(int32Index).Substring(int32stringComparisonIndex + "[[DATETIME]]".Length)
-                            stringNewDisplayLine = (stringPrefix & stringSystemDateTime & stringSuffix)
-                            arrayDisplayText(int32Index) = stringNewDisplayLine
+                            arrayDisplayText(int32Index) = stringPrefix & stringSystemDateTime & stringSuffix
                         End If
                         ' stringSystemTime is set only in the [[DATETIME]] branch, so a script
                         ' needs a [[DATETIME]] line earlier in it or on the same line before
@@ -379,8 +378,7 @@ Public Class formLegacy
                             int32stringComparisonIndex = arrayDisplayText(int32Index).IndexOf("[[TIME]]", StringComparison.OrdinalIgnoreCase)
                             stringPrefix = arrayDisplayText(int32Index).Substring(0, int32stringComparisonIndex)
                             stringSuffix = arrayDisplayText(int32Index).Substring(int32stringComparisonIndex + "[[TIME]]".Length)
-                            stringNewDisplayLine = (stringPrefix & stringSystemTime & stringSuffix)
-                            arrayDisplayText(int32Index) = stringNewDisplayLine
+                            arrayDisplayText(int32Index) = stringPrefix & stringSystemTime & stringSuffix
                         End If
                         If arrayDisplayText(int32Index).ToUpper.Contains("[[THISCOMPUTER]]") Then
                             'Display this computer name.
@@ -389,8 +387,7 @@ Public Class formLegacy
                             stringSuffix = arrayDisplayText(int32Index).Substring(int32stringComparisonIndex + "[[THISCOMPUTER]]".Length)
                             'Get this computer name.
                             stringThisComputerName = System.Environment.MachineName
-                            stringNewDisplayLine = (stringPrefix & stringThisComputerName & stringSuffix)
-                            arrayDisplayText(int32Index) = stringNewDisplayLine
+                            arrayDisplayText(int32Index) = stringPrefix & stringThisComputerName & stringSuffix
                         End If
                         ' The picture goes in through the clipboard, which replaces whatever the
                         ' user had copied. The line is then emptied so only a line break is typed
@@ -569,10 +566,9 @@ Public Class formLegacy
     ''' </summary>
     Public Function Cmonitor(ByVal state As Int32) As Int32
         'Call API to turn monitor off.
-        Dim intMSGR As Int32
         ' The state is passed as lParam. In the well-known Win32 convention, 2 is off, 1 is low
         ' power and -1 is on.
-        intMSGR = SendMessage(Me.Handle.ToInt32, WM_SYSCOMMAND, SC_MONITORPOWER, state)
+        SendMessage(Me.Handle.ToInt32, WM_SYSCOMMAND, SC_MONITORPOWER, state)
         'Return something other than image source to eliminate "No-Source" message.
         Return 2
     End Function
