@@ -117,10 +117,7 @@ Module LegacyModule
     Public int32ArrayLineCounter As Integer = 0
     Public stringExtractedString As String = ""
 
-    ''' <summary>
-    ''' Low word 1 with scale 2 gives 0.01.
-    ''' </summary>
-    Public wseconds As Decimal = New System.Decimal(1, 0, 0, False, 2)
+    Public wseconds As Decimal = 0.01D
     Public decimalCountdownSeconds As Decimal
     Public booleanTurnMonitorOff As Boolean = False
 

@@ -547,7 +547,7 @@ Public Class formLegacy
             For int32DisplayStringIndex = 0 To (stringLine.Length - 1)
                 richtextboxDisplay.AppendText(stringLine.Substring(int32DisplayStringIndex, 1))
                 ' At 0.01 seconds per character, a 40-character line takes at least 0.4 seconds.
-                wait(0.01)
+                wait(wseconds)
             Next
             'Append Line Return.
             richtextboxDisplay.AppendText(Environment.NewLine)
